@@ -6,7 +6,6 @@ Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices.Marshal
 Imports System.Security.Cryptography
 Imports System.Net.Security
-Imports System.Threading.ThreadStart
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 
 Partial Public Class Form1
@@ -371,7 +370,7 @@ Partial Public Class Form1
         ' Field 8 is the save time taken from Now, not the text of CreateTextBox8.
         Dim FinalCreateString As String = ("#&%" & CreateTextBox1.Text & "#&%" & CreateTextBox2.Text & "#&%" & CreateTextBox3.Text & "#&%" &
                                            CreateTextBox4.Text & "#&%" & CreateTextBox5.Text & "#&%" & CreateTextBox6.Text & "#&%" & CreateTextBox7.Text & "#&%" &
-                                           Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now) & "#&%" & CreateTextBox9.Text & "#&%" &
+                                           DateAndTime.Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now) & "#&%" & CreateTextBox9.Text & "#&%" &
                                            CreateTextBox10.Text & "#&%")
         Dim FileCreation As Boolean = False
         ' The name is the time to the second, yyyyMMddHHmmss, for example 20240105093007.meltarex.
@@ -505,7 +504,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        CreateTextBox8.Text = Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now)
+        CreateTextBox8.Text = DateAndTime.Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now)
     End Sub
 
     Private Sub AppCheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles AppCheckBox1.CheckedChanged

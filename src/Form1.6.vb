@@ -30,7 +30,7 @@ Partial Public Class Form1
                 ' "#&%A#&%B#&%". The eighth field is always the save time as day-month-year
                 ' without leading zeros plus the time, so the text in EditTextBox8 is not
                 ' stored.
-                Dim sInput As String = "#&%" & EditTextBox1.Text & "#&%" & EditTextBox2.Text & "#&%" & EditTextBox3.Text & "#&%" & EditTextBox4.Text & "#&%" & EditTextBox5.Text & "#&%" & EditTextBox6.Text & "#&%" & EditTextBox7.Text & "#&%" & Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now) & "#&%" & EditTextBox9.Text & "#&%" & EditTextBox10.Text & "#&%"
+                Dim sInput As String = "#&%" & EditTextBox1.Text & "#&%" & EditTextBox2.Text & "#&%" & EditTextBox3.Text & "#&%" & EditTextBox4.Text & "#&%" & EditTextBox5.Text & "#&%" & EditTextBox6.Text & "#&%" & EditTextBox7.Text & "#&%" & DateAndTime.Day(Now) & "-" & Month(Now) & "-" & Year(Now) & " " & TimeValue(Now) & "#&%" & EditTextBox9.Text & "#&%" & EditTextBox10.Text & "#&%"
                 Dim SaveStructureFlag As Boolean = False
                 ' This takes the second line of the selected entry's text, so it needs a
                 ' selected entry with at least one line break.
