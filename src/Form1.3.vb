@@ -161,11 +161,11 @@ Partial Public Class Form1
                             ErrorMessageClass2_1("Connection successfully established" & vbNewLine & "Click 'Apply FTP Settings' to save your settings")
                         End If
                     Catch e As WebException
-                        ' Matching relies on the exact wording of the exception message. Any other
-                        ' wording falls through to the generic branch.
-                        If e.Message.Contains("The remote server returned an error: (530) Not logged in.") Then
+                        ' Matched on the status code and the words that .NET and Mono share; any other
+                        ' error falls through to the generic branch.
+                        If e.Message.Contains("(530)") Then
                             ErrorMessageClass2("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-                        ElseIf e.Message.Contains("The remote name could not be resolved:") Then
+                        ElseIf e.Message.Contains("The remote name could not be resolved") Then
                             ErrorMessageClass2("Invalid server link" & vbNewLine & "Please check your server link then try again")
                         Else
                             ErrorMessageClass2("A fatal error occurred during web runtime" & vbNewLine & "Error: " & e.Message)

@@ -21,13 +21,13 @@ Partial Public Class Form1
             Dim response As FtpWebResponse = request.GetResponse()
             FileNotExist = True
         Catch ex As WebException
-            ' The exception text is matched word for word against the framework's message strings,
-            ' so any other wording falls to the generic branch.
-            If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+            ' Matched on the status code and the words that .NET and Mono share; any other error
+            ' falls to the generic branch.
+            If ex.Message.Contains("(530)") Then
                 ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-            ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
+            ElseIf ex.Message.Contains("The remote name could not be resolved") Then
                 ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-            ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+            ElseIf ex.Message.Contains("(550)") Then
                 ' A 550 on MakeDirectory is treated like success, so the upload is still attempted
                 ' into the existing path.
                 FileNotExist = True
@@ -46,11 +46,11 @@ Partial Public Class Form1
                 My.Computer.Network.UploadFile(AppTextBox1.Text & "\" & StoreObfuscatedNRIC & "\" & FileNameOutside, My.Settings.FTPLink & "/" & StoreObfuscatedNRIC & "/" & FileNameOutside, My.Settings.FTPUser, My.Settings.FTPPass, False, 1000, FileIO.UICancelOption.DoNothing)
                 netcredentials = True
             Catch ex As WebException
-                If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+                If ex.Message.Contains("(530)") Then
                     ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-                ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
+                ElseIf ex.Message.Contains("The remote name could not be resolved") Then
                     ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-                ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+                ElseIf ex.Message.Contains("(550)") Then
                     ErrorMessageClass1("Permissions error encountered or a file with same file name already exist" & vbNewLine & "Please check your FTP server then try again")
                 Else
                     ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)

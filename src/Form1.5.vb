@@ -20,13 +20,14 @@ Partial Public Class Form1
             line = reply.ReadLine
             Status = True
         Catch ex As Net.WebException
-            ' These checks match the framework's English message text. Under a localized .NET the
-            ' text differs, and the error falls through to the generic branch.
-            If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+            ' These checks match the status code, or the English message text that .NET and Mono
+            ' share. Under a localized .NET that text differs, and the error falls through to the
+            ' generic branch.
+            If ex.Message.Contains("(530)") Then
                 ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-            ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
+            ElseIf ex.Message.Contains("The remote name could not be resolved") Then
                 ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-            ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+            ElseIf ex.Message.Contains("(550)") Then
                 ErrorMessageClass1("The FTP directory that you specified in Settings does not exist" & vbNewLine & "Please edit your FTP server link then try again")
             Else
                 ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
@@ -266,11 +267,11 @@ Partial Public Class Form1
             loaded = True
         Catch ex As Net.WebException
             DisableEditingFieldsAndButton()
-            If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+            If ex.Message.Contains("(530)") Then
                 ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-            ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
+            ElseIf ex.Message.Contains("The remote name could not be resolved") Then
                 ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-            ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+            ElseIf ex.Message.Contains("(550)") Then
                 ErrorMessageClass1("File not found on the FTP server under the specified directory" & vbNewLine & "Please refresh your file list then try again")
             Else
                 ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)

@@ -128,13 +128,13 @@ Partial Public Class Form1
             DeleteResponse = DeleteSrequest.GetResponse()
             ContinueUpdateProcess = True
         Catch ex As WebException
-            ' These branches match the exception's message text, so a message in another
-            ' wording or language falls through to the generic branch.
-            If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+            ' These branches match the status code or the exception's message text, so a message
+            ' in another language falls through to the generic branch.
+            If ex.Message.Contains("(530)") Then
                 ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-            ElseIf ex.Message.Contains("The remote name could not be resolved:") = True Then
+            ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
                 ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-            ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") = True Then
+            ElseIf ex.Message.Contains("(550)") = True Then
                 ErrorMessageClass4("It seems that the file is already deleted on the server" & vbNewLine & "Do you want to continue the upload process?")
                 ' ErrorMessageClass4 leaves the user's answer in MsgBoxResultStatus. Declining
                 ' leaves ContinueUpdateProcess False, so the file is queued for retry.
@@ -159,11 +159,11 @@ Partial Public Class Form1
                 CreateResponse = CreateSrequest.GetResponse()
                 CreateSuccessStatus = True
             Catch ex As WebException
-                If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+                If ex.Message.Contains("(530)") Then
                     ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-                ElseIf ex.Message.Contains("The remote name could not be resolved:") = True Then
+                ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
                     ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-                ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") = True Then
+                ElseIf ex.Message.Contains("(550)") = True Then
                     ' A 550 on MakeDirectory is taken to mean the folder already exists.
                     CreateSuccessStatus = True
                 Else
@@ -183,11 +183,11 @@ Partial Public Class Form1
                                                showUI:=False, connectionTimeout:=1000, onUserCancel:=FileIO.UICancelOption.DoNothing)
                 uploadFlag = True
             Catch ex As WebException
-                If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+                If ex.Message.Contains("(530)") Then
                     ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-                ElseIf ex.Message.Contains("The remote name could not be resolved:") = True Then
+                ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
                     ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-                ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") = True Then
+                ElseIf ex.Message.Contains("(550)") = True Then
                     ErrorMessageClass1("Permissions error encountered" & vbNewLine & "Please check your FTP server then try again")
                 Else
                     ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
@@ -262,11 +262,11 @@ Partial Public Class Form1
             ' stays, and the user is told to refresh.
             RemoveEntry()
         Catch ex As WebException
-            If ex.Message = "The remote server returned an error: (530) Not logged in." Then
+            If ex.Message.Contains("(530)") Then
                 ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
-            ElseIf ex.Message.Contains("The remote name could not be resolved:") = True Then
+            ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
                 ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
-            ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") = True Then
+            ElseIf ex.Message.Contains("(550)") = True Then
                 ErrorMessageClass3("It seems that the file is already deleted on the server" & vbNewLine & "You might want to refresh your directory listing")
                 ContinueDeleteProcess = True
             Else

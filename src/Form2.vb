@@ -133,9 +133,9 @@ Public Class Form2
                 Dim resp2 As System.Net.FtpWebResponse = DirectCast(request2.GetResponse, System.Net.FtpWebResponse)
                 alreadyexist = True
             Catch ex As System.Net.WebException
-                If ex.Message = "The remote server returned an error: (530) Not logged in." Then
-                ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
-                ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+                If ex.Message.Contains("(530)") Then
+                ElseIf ex.Message.Contains("The remote name could not be resolved") Then
+                ElseIf ex.Message.Contains("(550)") Then
                     alreadyexist = True
                 Else
                 End If
@@ -149,9 +149,9 @@ Public Class Form2
                     My.Computer.Network.UploadFile(CopiedArrayListSource(index), My.Settings.FTPLink + "/" & CopiedArrayListDestination(index), My.Settings.FTPUser, My.Settings.FTPPass, False, 1000, FileIO.UICancelOption.DoNothing)
                     success = True
                 Catch ex As System.Net.WebException
-                    If ex.Message = "The remote server returned an error: (530) Not logged in." Then
-                    ElseIf ex.Message.Contains("The remote name could not be resolved:") Then
-                    ElseIf ex.Message.Contains("The remote server returned an error: (550) File unavailable") Then
+                    If ex.Message.Contains("(530)") Then
+                    ElseIf ex.Message.Contains("The remote name could not be resolved") Then
+                    ElseIf ex.Message.Contains("(550)") Then
                         alreadyexist = True
                     Else
                     End If
