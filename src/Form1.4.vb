@@ -108,11 +108,11 @@ Partial Public Class Form1
                         For Each name As String In AllFiles
                             NRICOnlyArray.Add(System.IO.Path.GetFileName(name))
                         Next
+                        NRICOnlyArray.Sort()
 
                         If Not NRICOnlyArray.Count = 0 Then
-                            ' Relies on timestamp names so that the last entry is taken as the
-                            ' most recent record. Read errors here are swallowed by the outer
-                            ' Catch.
+                            ' Sorted timestamp names put the most recent record last. Read errors
+                            ' here are swallowed by the outer Catch.
                             SplittedArray = Split(My.Computer.FileSystem.ReadAllText(AppTextBox1.Text & "\" & ObfuscateString(UITextBox1.Text) & "\" & NRICOnlyArray(NRICOnlyArray.Count - 1)), "#&%")
                             ' A saved record has ten fields with the delimiter at both ends, which
                             ' makes eleven delimiters and twelve parts. Parts 0 and 11 are empty,
@@ -408,8 +408,8 @@ Partial Public Class Form1
             CreateTextBox3.Text = Nothing
             CreateTextBox4.Text = Nothing
             CreateTextBox5.Text = "None"
-            CreateTextBox6.Text = Date.Now
-            CreateTextBox7.Text = Date.Now
+            CreateTextBox6.Value = Date.Now
+            CreateTextBox7.Value = Date.Now
             CreateTextBox9.Text = Nothing
             CreateTextBox10.Text = Nothing
             UITextBox1.Text = Nothing

@@ -136,6 +136,8 @@ Partial Public Class Form1
                             FeedstringforArray.Add(files)
                         Next
                     End If
+                    ' Names are yyyyMMddHHmmss: sorted, then reversed, the most recent is at the top.
+                    FeedstringforArray.Sort()
                     FeedstringforArray.Reverse()
                     loaded = True
                     If loaded = True Then
@@ -364,7 +366,7 @@ Partial Public Class Form1
                 EditTextBox3.Text = SplittedArray(3)
                 EditTextBox4.Text = SplittedArray(4)
                 EditTextBox5.Text = SplittedArray(5)
-                EditTextBox6.Text = myDate
+                EditTextBox6.Value = myDate
                 EditTextBox7.Text = SplittedArray(7)
                 EditTextBox8.Text = SplittedArray(8)
                 EditTextBox9.Text = SplittedArray(9)

@@ -68,8 +68,8 @@ Partial Public Class Form1
                     ' These are the blank-form defaults, and every reset below uses the same
                     ' values.
                     EditTextBox5.Text = "None"
-                    EditTextBox6.Text = Date.Now
-                    EditTextBox7.Text = Date.Now
+                    EditTextBox6.Value = Date.Now
+                    EditTextBox7.Value = Date.Now
                     EditTextBox8.Text = Nothing
                     EditTextBox9.Text = Nothing
                     EditTextBox10.Text = Nothing
@@ -236,8 +236,8 @@ Partial Public Class Form1
             EditTextBox3.Text = Nothing
             EditTextBox4.Text = Nothing
             EditTextBox5.Text = "None"
-            EditTextBox6.Text = Date.Now
-            EditTextBox7.Text = Date.Now
+            EditTextBox6.Value = Date.Now
+            EditTextBox7.Value = Date.Now
             EditTextBox8.Text = Nothing
             EditTextBox9.Text = Nothing
             EditTextBox10.Text = Nothing
@@ -335,8 +335,8 @@ Partial Public Class Form1
                 EditTextBox3.Text = Nothing
                 EditTextBox4.Text = Nothing
                 EditTextBox5.Text = "None"
-                EditTextBox6.Text = Date.Now
-                EditTextBox7.Text = Date.Now
+                EditTextBox6.Value = Date.Now
+                EditTextBox7.Value = Date.Now
                 EditTextBox8.Text = Nothing
                 EditTextBox9.Text = Nothing
                 EditTextBox10.Text = Nothing
@@ -383,8 +383,8 @@ Partial Public Class Form1
             EditTextBox3.Text = Nothing
             EditTextBox4.Text = Nothing
             EditTextBox5.Text = "None"
-            EditTextBox6.Text = Date.Now
-            EditTextBox7.Text = Date.Now
+            EditTextBox6.Value = Date.Now
+            EditTextBox7.Value = Date.Now
             EditTextBox8.Text = Nothing
             EditTextBox9.Text = Nothing
             EditTextBox10.Text = Nothing

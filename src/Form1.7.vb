@@ -351,9 +351,9 @@ Partial Public Class Form1
                         EditTextBox3.Text = SplittedArray(3)
                         EditTextBox4.Text = SplittedArray(4)
                         EditTextBox5.Text = SplittedArray(5)
-                        ' CStr formats the date with the current culture, and the picker parses
-                        ' that text back.
-                        EditTextBox6.Text = CStr(combinedDate)
+                        ' The picker takes the date as its Value: Mono's picker parses Text only in
+                        ' its own display format.
+                        EditTextBox6.Value = combinedDate
                         EditTextBox7.Text = SplittedArray(7)
                         EditTextBox8.Text = SplittedArray(8)
                         EditTextBox9.Text = SplittedArray(9)

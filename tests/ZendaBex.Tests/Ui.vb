@@ -68,7 +68,7 @@ Public Module Ui
             Dim text As String = If(textField IsNot Nothing, textField.GetValue(dialog),
                                     String.Join(vbLf, AllControls(dialog).OfType(Of Label).Select(Function(l) l.Text)))
             Shown.Add(dialog.Text & ": " & text)
-            Dim buttons = AllControls(dialog).OfType(Of Button).ToList()
+            Dim buttons = AllControls(dialog).OfType(Of Button).Where(Function(b) b.Visible).ToList()
             Dim wanted As String = If(Answers.Count > 0, Answers.Dequeue(), "")
             Dim choice = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = wanted), buttons.Last())
             choice.PerformClick()
@@ -143,5 +143,37 @@ Public Module Ui
 
     Public Function Fields(first As String) As String()
         Return {first, "Tan", "Dentistry", "Level 2", "None", "20-01-2027", "9:30 AM", "1-1-2026 9:00:00 AM", "Toothache", "Dr Lim"}
+    End Function
+End Module
+
+Public Module Records
+    Public Const Nric As String = "S1234567D"
+
+    Public Function PatientFolder(form As Global.ZendaBex.Form1, id As String) As String
+        Return IO.Path.Combine(form.AppTextBox1.Text, form.ObfuscateString(id))
+    End Function
+
+    ''' <summary>Fills the Create tab as a user would, for the patient in the NRIC box.</summary>
+    Public Sub FillCreateTab(form As Global.ZendaBex.Form1, id As String, first As String)
+        form.MainTabbingControl.SelectedTab = form.CreateTab
+        form.UITextBox1.Text = id
+        form.CreateTextBox1.Text = first
+        form.CreateTextBox2.Text = "Tan"
+        form.CreateTextBox3.Text = "Dentistry"
+        form.CreateTextBox4.Text = "Level 2"
+        form.CreateTextBox9.Text = "Toothache"
+        form.CreateTextBox10.Text = "Dr Lim"
+        WaitUntil(Function() form.CreateTextBox8.Text <> "") ' the timestamp, set by Timer1
+    End Sub
+
+    ''' <summary>Lists a patient's appointments on the Edit tab ("Show appointments").</summary>
+    Public Sub ShowAppointments(form As Global.ZendaBex.Form1, id As String)
+        form.MainTabbingControl.SelectedTab = form.EditTab
+        form.UITextBox1.Text = id
+        form.EditButton1.PerformClick()
+    End Sub
+
+    Public Function ListedFiles(form As Global.ZendaBex.Form1) As String()
+        Return form.ColorListBox1.Items.Cast(Of Object).Select(Function(i) Split(i.Text, vbCrLf)(1)).ToArray()
     End Function
 End Module
