@@ -168,7 +168,7 @@ Partial Public Class Form1
             Try
                 ' FirstOrDefault returns Nothing when no file exists, and reading its members then
                 ' throws. That exception is caught here as the "no appointment" case.
-                OpenWithFileDirectory = file.DirectoryName + "\" + file.ToString
+                OpenWithFileDirectory = file.DirectoryName + "\" + file.Name
                 FileOrNot = True
             Catch ex As Exception
                 MsgBox("There's no appointment to display", MsgBoxStyle.Information, "No appointment")

@@ -62,7 +62,7 @@ Public Module Ui
     End Sub
 
     Private Sub AnswerDialog(sender As Object, e As EventArgs)
-        For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToList()
+        For Each dialog As Form In Application.OpenForms.Cast(Of Form).Reverse().ToList()
             If Not dialog.Modal OrElse Not dialog.Visible Then Continue For
             Dim textField = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim text As String = If(textField IsNot Nothing, textField.GetValue(dialog),
@@ -99,21 +99,24 @@ Public Module Ui
 
     ''' <summary>
     ''' Starts the main form as the program does (My.Forms.Form1, shown, Form1_Load run), with the
-    ''' settings of a new user whose local folder is an empty folder.
+    ''' settings of a new user whose local folder is an empty folder (or with those saved before).
     ''' </summary>
-    Public Function StartForm1(Optional offline As Boolean = True) As Global.ZendaBex.Form1
+    Public Function StartForm1(Optional offline As Boolean = True, Optional keepSettings As Boolean = False) As Global.ZendaBex.Form1
         Global.ZendaBex.My.Forms.Form1 = Nothing
         Dim settings = Global.ZendaBex.My.Settings
-        settings.Reset()
-        settings.UpdateRequired = False
-        settings.LocalDir = NewFolder()
-        settings.OfflineMode = offline
-        settings.FTPLink = FtpLink & "/" & Guid.NewGuid().ToString("N")
-        settings.FTPUser = FtpUser
-        settings.FTPPass = FtpPass
+        If Not keepSettings Then
+            settings.Reset()
+            settings.UpdateRequired = False
+            settings.LocalDir = NewFolder()
+            settings.OfflineMode = offline
+            settings.FTPLink = FtpLink & "/" & Guid.NewGuid().ToString("N")
+            settings.FTPUser = FtpUser
+            settings.FTPPass = FtpPass
+        End If
         Dim form = Global.ZendaBex.My.Forms.Form1
         form.Show()
         Application.DoEvents()
+        Shown.Clear() ' a run with arguments also shows them as a record file
         Return form
     End Function
 
