@@ -112,6 +112,7 @@ Public Module Ui
             settings.FTPLink = FtpLink & "/" & Guid.NewGuid().ToString("N")
             settings.FTPUser = FtpUser
             settings.FTPPass = FtpPass
+            If Not offline Then Server.Call(settings.FTPLink, Net.WebRequestMethods.Ftp.MakeDirectory)
         End If
         Dim form = Global.ZendaBex.My.Forms.Form1
         form.Show()
@@ -179,4 +180,26 @@ Public Module Records
     Public Function ListedFiles(form As Global.ZendaBex.Form1) As String()
         Return form.ColorListBox1.Items.Cast(Of Object).Select(Function(i) Split(i.Text, vbCrLf)(1)).ToArray()
     End Function
+End Module
+
+''' <summary>Looks at the local FTP server as another client would.</summary>
+Public Module Server
+    Public Function [Call](link As String, method As String) As String
+        Dim request As Net.FtpWebRequest = Net.WebRequest.Create(link)
+        request.Credentials = New Net.NetworkCredential(FtpUser, FtpPass)
+        request.Method = method
+        Using reader As New IO.StreamReader(request.GetResponse().GetResponseStream())
+            Return reader.ReadToEnd()
+        End Using
+    End Function
+
+    Public Function Files(folderLink As String) As String()
+        Return [Call](folderLink, Net.WebRequestMethods.Ftp.ListDirectory).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(n) n.Split("/"c).Last()).OrderBy(Function(n) n).ToArray()
+    End Function
+
+    Public Sub Upload(link As String, text As String)
+        Using client As New Net.WebClient With {.Credentials = New Net.NetworkCredential(FtpUser, FtpPass)}
+            client.UploadString(link, text)
+        End Using
+    End Sub
 End Module
