@@ -3,6 +3,17 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
 <Assembly: CollectionBehavior(CollectionBehavior.CollectionPerAssembly)>
+<Assembly: AssemblyFixture(GetType(UiLoopEnd))>
+
+''' <summary>Ends the message loop after the last test, so that the loop's thread is not aborted
+''' while the runner exits.</summary>
+Public NotInheritable Class UiLoopEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.EndLoop()
+    End Sub
+End Class
 
 ''' <summary>
 ''' Runs the tests on one thread with a message loop, as the program runs (My.Forms keeps a form
@@ -13,6 +24,7 @@ Public Module Ui
     Public Const FtpUser As String = "meltarex"
     Public Const FtpPass As String = "secret"
 
+    Private LoopThread As Thread
     Private ReadOnly Host As Control = StartLoop()
     Private ReadOnly Answers As New Queue(Of String)
     ''' <summary>Each box or dialog shown, as "title: text".</summary>
@@ -22,18 +34,27 @@ Public Module Ui
     Private Function StartLoop() As Control
         Dim ready As New ManualResetEventSlim()
         Dim created As Control = Nothing
-        Dim loopThread As New Thread(Sub()
-                                         created = New Control()
-                                         Dim handle = created.Handle
-                                         ready.Set()
-                                         Application.Run()
-                                     End Sub)
-        loopThread.SetApartmentState(ApartmentState.STA)
-        loopThread.IsBackground = True
-        loopThread.Start()
+        LoopThread = New Thread(Sub()
+                                 created = New Control()
+                                 Dim handle = created.Handle
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        LoopThread.SetApartmentState(ApartmentState.STA)
+        LoopThread.IsBackground = True
+        LoopThread.Start()
         ready.Wait()
         Return created
     End Function
+
+    Public Sub EndLoop()
+        Host.Invoke(New MethodInvoker(Sub()
+                                          Watcher?.Stop()
+                                          Global.ZendaBex.My.Forms.Form1 = Nothing
+                                          Application.ExitThread()
+                                      End Sub))
+        LoopThread.Join(10000)
+    End Sub
 
     Public Sub OnUi(body As Action)
         Dim failure As ExceptionDispatchInfo = Nothing
