@@ -354,13 +354,25 @@ Partial Public Class Form1
     End Sub
 
     Private Sub AboutLinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles AboutLinkLabel1.LinkClicked
-        System.Diagnostics.Process.Start("http://www.appointments.example/")
+        OpenLink("http://www.appointments.example/")
         AboutLinkLabel1.LinkVisited = True
     End Sub
 
     Private Sub AboutLinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles AboutLinkLabel2.LinkClicked
-        System.Diagnostics.Process.Start("mailto:support@appointments.example?subject=Meltarex QR Data Generator v2 Bug Report (" & My.Application.Info.Version.ToString & ")")
+        OpenLink("mailto:support@appointments.example?subject=Meltarex QR Data Generator v2 Bug Report (" & My.Application.Info.Version.ToString & ")")
         AboutLinkLabel2.LinkVisited = True
+    End Sub
+
+    ''' <summary>
+    ''' Opens a link with the desktop's handler. Mono's Process.Start hands a link to none, so on
+    ''' Linux the link goes to xdg-open.
+    ''' </summary>
+    Private Sub OpenLink(ByVal link As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & link & """")
+        Else
+            System.Diagnostics.Process.Start(link)
+        End If
     End Sub
 
     Private Sub AppCheckBox1_Click(sender As Object, e As EventArgs) Handles AppCheckBox1.Click

@@ -129,6 +129,26 @@ Public Class ToolTests
     End Sub
 
     <Fact>
+    Public Sub AboutLinksOpenThroughTheDesktopHandler()
+        OnUi(Sub()
+                 Dim form = StartForm1()
+                 Dim folder = NewFolder()
+                 Dim opened = IO.Path.Combine(folder, "opened.txt")
+                 Dim browser = IO.Path.Combine(folder, "browser")
+                 IO.File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$@"" >> " & opened & vbLf)
+                 Process.Start("chmod", "+x " & browser).WaitForExit()
+                 Environment.SetEnvironmentVariable("BROWSER", browser) ' xdg-open hands links to $BROWSER
+                 For Each link In {form.AboutLinkLabel1, form.AboutLinkLabel2}
+                     CallPrivate(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
+                     Assert.True(link.LinkVisited)
+                 Next
+                 WaitUntil(Function() IO.File.Exists(opened) AndAlso IO.File.ReadAllLines(opened).Length = 2)
+                 Assert.Equal({"http://www.appointments.example/", "mailto:support@appointments.example?subject=Meltarex QR Data Generator v2 Bug Report (1.0.0.0)"},
+                              IO.File.ReadAllLines(opened).OrderBy(Function(l) l(0)).ToArray())
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CustomListBoxStacksRowsAndReportsTheClickedFile()
         OnUi(Sub()
                  Dim list As New Global.ZendaBex.CustomListBox()
