@@ -86,8 +86,8 @@ Partial Public Class Form1
                     ElseIf NetworkAvailability = False Then
                         ' The three pending lists are always appended together, so one index
                         ' describes one pending file across all three.
-                        FilesNotUploadedSource.Add(AppTextBox1.Text & "\" & StoreObfuscatedNRIC & "\" & FileNameOutside)
-                        FilesNotUploadedDestination.Add(StoreObfuscatedNRIC & "\" & FileNameOutside)
+                        FilesNotUploadedSource.Add(AppTextBox1.Text & "\" & StoreEditObfuscatedNRICandItem)
+                        FilesNotUploadedDestination.Add(StoreEditObfuscatedNRICandItem)
                         FilesNotUploadedNRIC.Add(StoreEditObfuscatedNRIC)
                         MsgBox("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again", MsgBoxStyle.Critical, "Failed")
                     Else

@@ -86,6 +86,26 @@ Public Class OnlineTests
     End Sub
 
     <Fact>
+    Public Sub ChangesSavedWhenTheNetworkIsLostAreQueuedForTheEditedRecord()
+        OnUi(Sub()
+                 Dim form = StartForm1(offline:=False)
+                 Server.Call(PatientLink(form), Net.WebRequestMethods.Ftp.MakeDirectory)
+                 Server.Upload(PatientLink(form) & "/20260101090000.meltarex", "#&%" & String.Join("#&%", Fields("Ana")) & "#&%")
+                 ShowAppointments(form, Nric)
+                 WaitUntil(Function() form.EditButton1.Enabled)
+                 form.ColorListBox1.SelectedIndex = 0
+                 WaitUntil(Function() form.ColorListBox1.Enabled AndAlso form.EditButton2.Enabled)
+                 form.NetworkAvailability = False
+                 Answer("OK")
+                 form.EditButton2.PerformClick()
+                 Assert.StartsWith("Failed: I cannot detect any network connection", Shown.Single())
+                 Dim record = form.ObfuscateString(Nric) & "\20260101090000.meltarex"
+                 Assert.Equal({record}, form.FilesNotUploadedDestination.ToArray())
+                 Assert.Equal({form.AppTextBox1.Text & "\" & record}, form.FilesNotUploadedSource.ToArray())
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AppointmentMadeWhileTheServerIsDownIsUploadedFromTheReuploadWindow()
         OnUi(Sub()
                  Dim form = StartForm1(offline:=False)
