@@ -4,6 +4,22 @@ Public Class OnlineTests
         Return Global.ZendaBex.My.Settings.FTPLink & "/" & form.ObfuscateString(Nric)
     End Function
 
+    ''' <summary>Puts records of the patient on the server, as another computer would have.</summary>
+    Private Shared Sub UploadRecords(form As Global.ZendaBex.Form1, ParamArray days() As Integer)
+        Server.Call(PatientLink(form), Net.WebRequestMethods.Ftp.MakeDirectory)
+        For Each day In days
+            Server.Upload(PatientLink(form) & "/2026010" & day & "090000.meltarex", "#&%" & String.Join("#&%", Fields("Name" & day)) & "#&%")
+        Next
+    End Sub
+
+    ''' <summary>Lists the patient's appointments on the server and opens one.</summary>
+    Private Shared Sub OpenFromServer(form As Global.ZendaBex.Form1, name As String)
+        ShowAppointments(form, Nric)
+        WaitUntil(Function() form.EditButton1.Enabled)
+        form.ColorListBox1.SelectedIndex = Array.IndexOf(ListedFiles(form), name)
+        WaitUntil(Function() form.ColorListBox1.Enabled AndAlso form.EditButton2.Enabled)
+    End Sub
+
     Private Shared Sub CreateAndWait(form As Global.ZendaBex.Form1, first As String)
         Dim second = DateTime.Now.Second
         WaitUntil(Function() DateTime.Now.Second <> second) ' records are named to the second
@@ -47,17 +63,10 @@ Public Class OnlineTests
     Public Sub ShowOpenSaveAndDeleteAppointmentsOnTheServer()
         OnUi(Sub()
                  Dim form = StartForm1(offline:=False)
-                 Server.Call(PatientLink(form), Net.WebRequestMethods.Ftp.MakeDirectory)
-                 For Each day In {1, 2}
-                     Server.Upload(PatientLink(form) & "/2026010" & day & "090000.meltarex", "#&%" & String.Join("#&%", Fields("Name" & day)) & "#&%")
-                 Next
-                 ShowAppointments(form, Nric)
-                 WaitUntil(Function() form.EditButton1.Enabled)
-                 Assert.Equal({"20260101090000.meltarex", "20260102090000.meltarex"}, ListedFiles(form).OrderBy(Function(n) n).ToArray())
-
+                 UploadRecords(form, 1, 2)
                  ' Opening downloads the record into a local folder that this computer does not have yet.
-                 form.ColorListBox1.SelectedIndex = Array.IndexOf(ListedFiles(form), "20260102090000.meltarex")
-                 WaitUntil(Function() form.ColorListBox1.Enabled AndAlso form.EditButton2.Enabled)
+                 OpenFromServer(form, "20260102090000.meltarex")
+                 Assert.Equal({"20260101090000.meltarex", "20260102090000.meltarex"}, ListedFiles(form).OrderBy(Function(n) n).ToArray())
                  Assert.Equal("Name2", form.EditTextBox1.Text)
                  Assert.True(IO.File.Exists(IO.Path.Combine(PatientFolder(form, Nric), "20260102090000.meltarex")))
 
@@ -71,10 +80,7 @@ Public Class OnlineTests
                  Assert.Equal({"Name2", "Fever"}, {Split(onServer, "#&%")(1), Split(onServer, "#&%")(9)})
                  Assert.Empty(form.FilesNotUploadedSource)
 
-                 ShowAppointments(form, Nric)
-                 WaitUntil(Function() form.EditButton1.Enabled)
-                 form.ColorListBox1.SelectedIndex = Array.IndexOf(ListedFiles(form), "20260102090000.meltarex")
-                 WaitUntil(Function() form.ColorListBox1.Enabled AndAlso form.EditButton3.Enabled)
+                 OpenFromServer(form, "20260102090000.meltarex")
                  Answer("OK")
                  form.EditButton3.PerformClick()
                  WaitUntil(Function() Shown.Count > 0)
@@ -89,12 +95,8 @@ Public Class OnlineTests
     Public Sub ChangesSavedWhenTheNetworkIsLostAreQueuedForTheEditedRecord()
         OnUi(Sub()
                  Dim form = StartForm1(offline:=False)
-                 Server.Call(PatientLink(form), Net.WebRequestMethods.Ftp.MakeDirectory)
-                 Server.Upload(PatientLink(form) & "/20260101090000.meltarex", "#&%" & String.Join("#&%", Fields("Ana")) & "#&%")
-                 ShowAppointments(form, Nric)
-                 WaitUntil(Function() form.EditButton1.Enabled)
-                 form.ColorListBox1.SelectedIndex = 0
-                 WaitUntil(Function() form.ColorListBox1.Enabled AndAlso form.EditButton2.Enabled)
+                 UploadRecords(form, 1)
+                 OpenFromServer(form, "20260101090000.meltarex")
                  form.NetworkAvailability = False
                  Answer("OK")
                  form.EditButton2.PerformClick()
