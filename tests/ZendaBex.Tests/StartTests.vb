@@ -14,6 +14,8 @@ Public Class StartTests
                  Assert.Equal(Global.ZendaBex.My.Settings.LocalDir, form.AppTextBox1.Text)
                  Assert.Equal("Meltarex QR Data Manager", form.Text)
                  Assert.StartsWith("Version ", form.AboutLabel2.Text)
+                 Assert.StartsWith("Meltarex QR Data Manager", form.AboutLabel1.Text)
+                 Assert.Contains("QRCoder", form.TextBox1.Text)
                  Assert.True(form.Timer3.Enabled) ' first run: the balloon hint
              End Sub)
     End Sub
