@@ -153,7 +153,8 @@ Public Class CustomListBox
             End With
             '----------------'
             With panel
-                .Location = New Point(x, y)
+                ' Location is relative to the scrolled view, so the scroll offset is added.
+                .Location = New Point(x + AutoScrollPosition.X, y + AutoScrollPosition.Y)
 
                 'a lazy way to prevent the panel from hogging up too much space
                 'otherwise, the listbox WOULD be scrollable even if they are not many items in it.

@@ -164,6 +164,19 @@ Public Class ToolTests
                  CallPrivate(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                  CallPrivate(label, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                  Assert.Equal({"20260102090000.meltarex"}, clicked.ToArray())
+
+                 ' A row added while the list is scrolled down still goes under the last one.
+                 Using host As New Form()
+                     host.Controls.Add(list)
+                     host.Show()
+                     For Each day In {3, 4, 5, 6}
+                         list.UpdateItems("2026010" & day & "090000.meltarex", "Day " & day)
+                     Next
+                     list.AutoScrollPosition = New Point(0, 100)
+                     list.UpdateItems("20260107090000.meltarex", "Wednesday")
+                     Dim tops = list.Controls.Cast(Of Panel).Select(Function(r) r.Top - list.AutoScrollPosition.Y).ToArray()
+                     Assert.Equal({0, 40, 80, 120, 160, 200, 240}, tops)
+                 End Using
              End Sub)
     End Sub
 End Class
