@@ -14,10 +14,10 @@ Partial Public Class Form1
     Private Sub OnlineNewUpload()
         Dim netcredentials As Boolean
         Dim FileNotExist As Boolean = False
-        Dim request As FtpWebRequest = WebRequest.Create(My.Settings.FTPLink & "/" & StoreObfuscatedNRIC)
-        request.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-        request.Method = WebRequestMethods.Ftp.MakeDirectory
         Try
+            Dim request As FtpWebRequest = WebRequest.Create(My.Settings.FTPLink & "/" & StoreObfuscatedNRIC)
+            request.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+            request.Method = WebRequestMethods.Ftp.MakeDirectory
             Dim response As FtpWebResponse = request.GetResponse()
             FileNotExist = True
         Catch ex As WebException
@@ -55,6 +55,8 @@ Partial Public Class Form1
                 Else
                     ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
                 End If
+            Catch ex As Exception
+                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
         End If
 

@@ -9,13 +9,14 @@ Partial Public Class Form1
     ''' EditButton1_Click comes back.
     ''' </summary>
     Private Sub ListDirectory()
-        Dim request As Net.FtpWebRequest = Net.WebRequest.Create(My.Settings.FTPLink & "/" & ObfuscateString(UITextBox1.Text))
-        request.Credentials = New Net.NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-        request.Method = Net.WebRequestMethods.Ftp.ListDirectory
+        Dim request As Net.FtpWebRequest = Nothing
         Dim reply As IO.StreamReader = Nothing
         Dim line As String = Nothing
         Dim Status As Boolean = False
         Try
+            request = Net.WebRequest.Create(My.Settings.FTPLink & "/" & ObfuscateString(UITextBox1.Text))
+            request.Credentials = New Net.NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+            request.Method = Net.WebRequestMethods.Ftp.ListDirectory
             reply = New IO.StreamReader(request.GetResponse.GetResponseStream)
             line = reply.ReadLine
             Status = True
@@ -38,24 +39,28 @@ Partial Public Class Form1
         Dim PreviousElement As String = Nothing
         If Status = True Then
             Dim ListDirectoryArrayList As New ArrayList
-            ' Reading stops only when a name repeats the previous one. A name without ".meltarex"
-            ' does not advance line, so on the next pass it matches PreviousElement and ends the
-            ' loop. No entries after it are read.
-            While Not line Is Nothing
-                SplittedStringForEditListBox1 = line
-                ' A listing line may carry a path, so only the part after the last "/" is kept.
-                Dim splitstring As String() = Split(SplittedStringForEditListBox1, "/", -1)
-                SplittedStringForEditListBox1 = splitstring.GetValue(UBound(splitstring, 1))
-                If SplittedStringForEditListBox1 = PreviousElement Then
-                    line = Nothing
-                End If
-                PreviousElement = SplittedStringForEditListBox1
-                If SplittedStringForEditListBox1.Contains(".meltarex") Then
-                    ListDirectoryArrayList.Add(SplittedStringForEditListBox1)
+            ' Every entry advances line, so reading ends with the listing. Only names with
+            ' ".meltarex" are kept. A read that fails part way shows the error, and the names read
+            ' so far are listed.
+            Try
+                While Not line Is Nothing
+                    SplittedStringForEditListBox1 = line
+                    ' A listing line may carry a path, so only the part after the last "/" is kept.
+                    Dim splitstring As String() = Split(SplittedStringForEditListBox1, "/", -1)
+                    SplittedStringForEditListBox1 = splitstring.GetValue(UBound(splitstring, 1))
+                    If SplittedStringForEditListBox1 = PreviousElement Then
+                        line = Nothing
+                    End If
+                    PreviousElement = SplittedStringForEditListBox1
+                    If SplittedStringForEditListBox1.Contains(".meltarex") Then
+                        ListDirectoryArrayList.Add(SplittedStringForEditListBox1)
+                    End If
                     line = reply.ReadLine
-                End If
-            End While
-            reply.Close()
+                End While
+                reply.Close()
+            Catch ex As Exception
+                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            End Try
             reply = Nothing
             request = Nothing
             ' Entries are shown in the reverse of the order the server returned them.

@@ -121,10 +121,10 @@ Partial Public Class Form1
         Dim DeleteResponse As FtpWebResponse
         ' The server copy is deleted before the new one is uploaded. The upload runs only if
         ' this delete succeeds or the user agrees to continue after a 550.
-        Dim DeleteSrequest As FtpWebRequest = WebRequest.Create(FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItem)
-        DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-        DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
         Try
+            Dim DeleteSrequest As FtpWebRequest = WebRequest.Create(FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItem)
+            DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+            DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
             DeleteResponse = DeleteSrequest.GetResponse()
             ContinueUpdateProcess = True
         Catch ex As WebException
@@ -152,10 +152,10 @@ Partial Public Class Form1
         If DeleteSuccessStatus = True Then
             Dim CreateSuccessStatus As Boolean = False
             Dim CreateResponse As FtpWebResponse
-            Dim CreateSrequest As FtpWebRequest = WebRequest.Create(My.Settings.FTPLink & "/" & StoreEditObfuscatedNRIC)
-            CreateSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-            CreateSrequest.Method = WebRequestMethods.Ftp.MakeDirectory
             Try
+                Dim CreateSrequest As FtpWebRequest = WebRequest.Create(My.Settings.FTPLink & "/" & StoreEditObfuscatedNRIC)
+                CreateSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+                CreateSrequest.Method = WebRequestMethods.Ftp.MakeDirectory
                 CreateResponse = CreateSrequest.GetResponse()
                 CreateSuccessStatus = True
             Catch ex As WebException
@@ -192,6 +192,8 @@ Partial Public Class Form1
                 Else
                     ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
                 End If
+            Catch ex As Exception
+                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
         End If
         ' The button text is restored on the UI thread whether or not the upload succeeded.
@@ -252,10 +254,10 @@ Partial Public Class Form1
         Dim DeleteResponse As FtpWebResponse
         ' The server copy is removed first, and the local file only after the server delete
         ' succeeds or the server reports it already missing.
-        Dim DeleteSrequest As FtpWebRequest = WebRequest.Create(FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItem)
-        DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-        DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
         Try
+            Dim DeleteSrequest As FtpWebRequest = WebRequest.Create(FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItem)
+            DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+            DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
             DeleteResponse = DeleteSrequest.GetResponse()
             ContinueDeleteProcess = True
             ' The list entry is removed only on a confirmed server delete. On the 550 path it

@@ -126,10 +126,10 @@ Public Class Form2
             ' The upload goes ahead only if MakeDirectory succeeds or the server answers 550,
             ' which is taken to mean the folder already exists. A 530, an unresolved host or any
             ' other error skips the upload, and the file is counted as failed.
-            Dim request2 As FtpWebRequest = DirectCast(WebRequest.Create(My.Settings.FTPLink + "/" & CopiedArrayListNRIC(index)), FtpWebRequest)
-            request2.Credentials = New Net.NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
-            request2.Method = WebRequestMethods.Ftp.MakeDirectory
             Try
+                Dim request2 As FtpWebRequest = DirectCast(WebRequest.Create(My.Settings.FTPLink + "/" & CopiedArrayListNRIC(index)), FtpWebRequest)
+                request2.Credentials = New Net.NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
+                request2.Method = WebRequestMethods.Ftp.MakeDirectory
                 Dim resp2 As System.Net.FtpWebResponse = DirectCast(request2.GetResponse, System.Net.FtpWebResponse)
                 alreadyexist = True
             Catch ex As System.Net.WebException
@@ -183,6 +183,14 @@ Public Class Form2
             ErrorMessageClass1("Number of files not uploaded successfully: " & FailedArrayListNRIC.Count & vbNewLine + "Please use the 'Test Connection' feature to ensure your connection is working and check whether the file exist in the stated directory")
             UpdateArray()
 
+        End If
+    End Sub
+
+    Private Sub Form2_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        ' The upload worker invokes this window until it ends, so the window stays open while it
+        ' runs with both buttons disabled. ClearAndCloseForm enables them before it closes.
+        If Button2.Enabled = False AndAlso OnlineReUploadThread IsNot Nothing AndAlso OnlineReUploadThread.IsAlive Then
+            e.Cancel = True
         End If
     End Sub
 

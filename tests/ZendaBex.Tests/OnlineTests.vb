@@ -64,6 +64,7 @@ Public Class OnlineTests
         OnUi(Sub()
                  Dim form = StartForm1(offline:=False)
                  UploadRecords(form, 1, 2)
+                 Server.Upload(PatientLink(form) & "/20251231-notes.txt", "not a record") ' listed first, left out
                  ' Opening downloads the record into a local folder that this computer does not have yet.
                  OpenFromServer(form, "20260102090000.meltarex")
                  Assert.Equal({"20260101090000.meltarex", "20260102090000.meltarex"}, ListedFiles(form).OrderBy(Function(n) n).ToArray())
@@ -85,14 +86,14 @@ Public Class OnlineTests
                  form.EditButton3.PerformClick()
                  WaitUntil(Function() Shown.Count > 0)
                  Assert.Equal("Success: File deleted locally and from the FTP server", Shown.Single())
-                 Assert.Equal({"20260101090000.meltarex"}, Server.Files(PatientLink(form)))
+                 Assert.Equal({"20251231-notes.txt", "20260101090000.meltarex"}, Server.Files(PatientLink(form)))
                  Assert.False(IO.File.Exists(IO.Path.Combine(PatientFolder(form, Nric), "20260102090000.meltarex")))
                  Assert.Equal({"20260101090000.meltarex"}, ListedFiles(form))
              End Sub)
     End Sub
 
     <Fact>
-    Public Sub ChangesSavedWhenTheNetworkIsLostAreQueuedForTheEditedRecord()
+    Public Sub ChangesThatCannotBeUploadedAreQueuedForTheEditedRecord()
         OnUi(Sub()
                  Dim form = StartForm1(offline:=False)
                  UploadRecords(form, 1)
@@ -104,6 +105,21 @@ Public Class OnlineTests
                  Dim record = form.ObfuscateString(Nric) & "\20260101090000.meltarex"
                  Assert.Equal({record}, form.FilesNotUploadedDestination.ToArray())
                  Assert.Equal({form.AppTextBox1.Text & "\" & record}, form.FilesNotUploadedSource.ToArray())
+
+                 ' So are they with a link typed in Settings, not applied, that is no ftp address,
+                 ' and a delete with it is refused.
+                 form.NetworkAvailability = True
+                 OpenFromServer(form, "20260101090000.meltarex")
+                 form.FTPTextBox1.Text = "files.example/Meltarex"
+                 Answer("OK", "OK")
+                 form.EditButton3.PerformClick()
+                 WaitUntil(Function() Shown.Count = 2)
+                 form.EditButton2.PerformClick()
+                 WaitUntil(Function() form.EditButton2.Text = "Save and Submit changes")
+                 Assert.Equal(3, Shown.Count)
+                 Assert.All(Shown.Skip(1), Sub(s) Assert.StartsWith("Error: A fatal error occurred during runtime", s))
+                 Assert.Equal({record, record}, form.FilesNotUploadedDestination.ToArray())
+                 Assert.Equal({"20260101090000.meltarex"}, Server.Files(PatientLink(form)))
              End Sub)
     End Sub
 
@@ -116,7 +132,20 @@ Public Class OnlineTests
                  Answer("Yes", "OK")
                  CreateAndWait(form, "Ana")
                  Assert.StartsWith("Error: A fatal error occurred during web runtime", Shown(1))
-                 Assert.Single(form.FilesNotUploadedSource)
+                 ' A link that is no ftp address is reported on create, which queues the file, on
+                 ' listing, and in the re-upload window, which keeps both files.
+                 Global.ZendaBex.My.Settings.FTPLink = "files.example/Meltarex"
+                 Answer("Yes", "OK", "OK", "OK")
+                 CreateAndWait(form, "Ben")
+                 ShowAppointments(form, Nric)
+                 WaitUntil(Function() form.EditButton1.Enabled)
+                 form.ToolStripStatusLabel1.PerformClick()
+                 Global.ZendaBex.My.Forms.Form2.Button1.PerformClick()
+                 WaitUntil(Function() Global.ZendaBex.My.Forms.Form2.Button1.Enabled)
+                 Global.ZendaBex.My.Forms.Form2.Close()
+                 Assert.All(Shown.Skip(3).Take(2), Sub(s) Assert.StartsWith("Error: A fatal error occurred during runtime", s))
+                 Assert.StartsWith("Error: Number of files not uploaded successfully: 2", Shown(5))
+                 Assert.Equal(2, form.FilesNotUploadedSource.Count)
 
                  ' The program and the server start again.
                  form.Close()
@@ -128,10 +157,12 @@ Public Class OnlineTests
                  Dim reupload = Global.ZendaBex.My.Forms.Form2
                  Answer("OK")
                  reupload.Button1.PerformClick()
+                 reupload.Close() ' the title bar's close, refused while the upload runs
+                 Assert.True(reupload.Visible)
                  WaitUntil(Function() Not reupload.Visible)
                  Assert.Equal("Success: All files uploaded successfully", Shown.Last())
                  Assert.Empty(form.FilesNotUploadedSource)
-                 Assert.Single(Server.Files(PatientLink(form)))
+                 Assert.Equal(2, Server.Files(PatientLink(form)).Length)
              End Sub)
     End Sub
 End Class

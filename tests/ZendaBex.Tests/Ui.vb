@@ -127,6 +127,10 @@ Public Module Ui
         Dim settings = Global.ZendaBex.My.Settings
         If Not keepSettings Then
             settings.Reset()
+            ' Mono's Reset reloads what an earlier test saved, so the pending lists are emptied here.
+            settings.FailedUploadDestination = Nothing
+            settings.FailedUploadSource = Nothing
+            settings.FailedObfuscatedNRIC = Nothing
             settings.UpdateRequired = False
             settings.LocalDir = NewFolder()
             settings.OfflineMode = offline
