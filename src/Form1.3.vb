@@ -160,6 +160,7 @@ Partial Public Class Form1
                         If CInt(response.StatusCode) = "257" Then
                             ErrorMessageClass2_1("Connection successfully established" & vbNewLine & "Click 'Apply FTP Settings' to save your settings")
                         End If
+                        response.Close()
                     Catch e As WebException
                         ' Matched on the status code and the words that .NET and Mono share; any other
                         ' error falls through to the generic branch.

@@ -19,6 +19,7 @@ Partial Public Class Form1
             request.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
             request.Method = WebRequestMethods.Ftp.MakeDirectory
             Dim response As FtpWebResponse = request.GetResponse()
+            response.Close()
             FileNotExist = True
         Catch ex As WebException
             ' Matched on the status code and the words that .NET and Mono share; any other error
@@ -378,7 +379,7 @@ Partial Public Class Form1
         ' The name is the time to the second, yyyyMMddHHmmss, for example 20240105093007.meltarex.
         ' Names therefore sort in time order. A second record for the same ID within the same
         ' second overwrites the first, because WriteAllText is called with append False.
-        Dim NewFileName As String = Format(Date.Now, "yyyy") & Format(Date.Now, "MM") & Format(Date.Now, "dd") & Format(Date.Now, "HH") & Format(Date.Now, "mm") & Format(Date.Now, "ss") & ".meltarex"
+        Dim NewFileName As String = Format(Date.Now, "yyyyMMddHHmmss") & ".meltarex"
         FileNameOutside = NewFileName
 
         Try

@@ -126,6 +126,7 @@ Partial Public Class Form1
             DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
             DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
             DeleteResponse = DeleteSrequest.GetResponse()
+            DeleteResponse.Close()
             ContinueUpdateProcess = True
         Catch ex As WebException
             ' These branches match the status code or the exception's message text, so a message
@@ -157,6 +158,7 @@ Partial Public Class Form1
                 CreateSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
                 CreateSrequest.Method = WebRequestMethods.Ftp.MakeDirectory
                 CreateResponse = CreateSrequest.GetResponse()
+                CreateResponse.Close()
                 CreateSuccessStatus = True
             Catch ex As WebException
                 If ex.Message.Contains("(530)") Then
@@ -259,6 +261,7 @@ Partial Public Class Form1
             DeleteSrequest.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
             DeleteSrequest.Method = WebRequestMethods.Ftp.DeleteFile
             DeleteResponse = DeleteSrequest.GetResponse()
+            DeleteResponse.Close()
             ContinueDeleteProcess = True
             ' The list entry is removed only on a confirmed server delete. On the 550 path it
             ' stays, and the user is told to refresh.

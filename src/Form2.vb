@@ -131,6 +131,7 @@ Public Class Form2
                 request2.Credentials = New Net.NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
                 request2.Method = WebRequestMethods.Ftp.MakeDirectory
                 Dim resp2 As System.Net.FtpWebResponse = DirectCast(request2.GetResponse, System.Net.FtpWebResponse)
+                resp2.Close()
                 alreadyexist = True
             Catch ex As System.Net.WebException
                 If ex.Message.Contains("(530)") Then
