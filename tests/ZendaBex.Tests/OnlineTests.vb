@@ -140,9 +140,10 @@ Public Class OnlineTests
                  ShowAppointments(form, Nric)
                  WaitUntil(Function() form.EditButton1.Enabled)
                  form.ToolStripStatusLabel1.PerformClick()
-                 Global.ZendaBex.My.Forms.Form2.Button1.PerformClick()
-                 WaitUntil(Function() Global.ZendaBex.My.Forms.Form2.Button1.Enabled)
-                 Global.ZendaBex.My.Forms.Form2.Close()
+                 Dim reupload = Global.ZendaBex.My.Forms.Form2
+                 reupload.Button1.PerformClick()
+                 WaitUntil(Function() reupload.Button1.Enabled)
+                 reupload.Close()
                  Assert.All(Shown.Skip(3).Take(2), Sub(s) Assert.StartsWith("Error: A fatal error occurred during runtime", s))
                  Assert.StartsWith("Error: Number of files not uploaded successfully: 2", Shown(5))
                  Assert.Equal(2, form.FilesNotUploadedSource.Count)
@@ -154,7 +155,7 @@ Public Class OnlineTests
                  Global.ZendaBex.My.Settings.Reload()
                  form = StartForm1(keepSettings:=True)
                  form.ToolStripStatusLabel1.PerformClick()
-                 Dim reupload = Global.ZendaBex.My.Forms.Form2
+                 reupload = Global.ZendaBex.My.Forms.Form2
                  Answer("OK")
                  reupload.Button1.PerformClick()
                  reupload.Close() ' the title bar's close, refused while the upload runs
