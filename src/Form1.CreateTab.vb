@@ -25,18 +25,18 @@ Partial Public Class Form1
             ' Matched on the status code and the words that .NET and Mono share; any other error
             ' falls to the generic branch.
             If ex.Message.Contains("(530)") Then
-                ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
             ElseIf ex.Message.Contains("The remote name could not be resolved") Then
-                ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
             ElseIf ex.Message.Contains("(550)") Then
                 ' A 550 on MakeDirectory is treated like success, so the upload is still attempted
                 ' into the existing path.
                 FileNotExist = True
             Else
-                ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
         Catch ex As Exception
-            ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
 
         netcredentials = False
@@ -48,16 +48,16 @@ Partial Public Class Form1
                 netcredentials = True
             Catch ex As WebException
                 If ex.Message.Contains("(530)") Then
-                    ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                    ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
                 ElseIf ex.Message.Contains("The remote name could not be resolved") Then
-                    ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                    ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
                 ElseIf ex.Message.Contains("(550)") Then
-                    ErrorMessageClass1("Permissions error encountered or a file with same file name already exist" & vbNewLine & "Please check your FTP server then try again")
+                    ShowErrorMessage("Permissions error encountered or a file with same file name already exist" & vbNewLine & "Please check your FTP server then try again")
                 Else
-                    ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                    ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
                 End If
             Catch ex As Exception
-                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
         End If
 
@@ -387,13 +387,13 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(AppTextBox1.Text & "\" & ObfuscateString(UITextBox1.Text) & "\" & NewFileName, FinalCreateString, False)
             FileCreation = True
         Catch ex As DirectoryNotFoundException
-            ErrorMessageClass1("Directory specified not found" & vbNewLine & "Please check the local directory in the Settings tab and try again")
+            ShowErrorMessage("Directory specified not found" & vbNewLine & "Please check the local directory in the Settings tab and try again")
         Catch ex As IOException
-            ErrorMessageClass1("Disk space full" & vbNewLine & "Please change your local directory to another with sufficient disk space")
+            ShowErrorMessage("Disk space full" & vbNewLine & "Please change your local directory to another with sufficient disk space")
         Catch ex As UnauthorizedAccessException
-            ErrorMessageClass1("You do not enough priviledge to read or write in the designated directory" & vbNewLine & "Please change your local directory to another with read and write permission")
+            ShowErrorMessage("You do not enough priviledge to read or write in the designated directory" & vbNewLine & "Please change your local directory to another with read and write permission")
         Catch ex As Exception
-            ErrorMessageClass1("Fatal error" & vbNewLine & "Please contact the developers immediately" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("Fatal error" & vbNewLine & "Please contact the developers immediately" & vbNewLine & "Error: " & ex.Message)
         End Try
 
         If FileCreation = True Then
@@ -426,7 +426,7 @@ Partial Public Class Form1
                     FilesNotUploadedSource.Add(AppTextBox1.Text & "\" & StoreObfuscatedNRIC & "\" & FileNameOutside)
                     FilesNotUploadedDestination.Add(StoreObfuscatedNRIC & "\" & FileNameOutside)
                     FilesNotUploadedNRIC.Add(StoreObfuscatedNRIC)
-                    ErrorMessageClass1("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again")
+                    ShowErrorMessage("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again")
                 Else
                     ' The button stays disabled until the upload thread calls EnableCreateButton1.
                     CreateButton1.Enabled = False
@@ -440,7 +440,7 @@ Partial Public Class Form1
             ' In offline mode the Catch above has already shown the cause, so no second message is
             ' shown.
             If AppCheckBox1.Checked = False Then
-                ErrorMessageClass1("File creation failed, aborting any online instructions" & vbNewLine & "Please resolve the problem and try again")
+                ShowErrorMessage("File creation failed, aborting any online instructions" & vbNewLine & "Please resolve the problem and try again")
             End If
         End If
     End Sub

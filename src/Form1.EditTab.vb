@@ -25,16 +25,16 @@ Partial Public Class Form1
             ' share. Under a localized .NET that text differs, and the error falls through to the
             ' generic branch.
             If ex.Message.Contains("(530)") Then
-                ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
             ElseIf ex.Message.Contains("The remote name could not be resolved") Then
-                ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
             ElseIf ex.Message.Contains("(550)") Then
-                ErrorMessageClass1("The FTP directory that you specified in Settings does not exist" & vbNewLine & "Please edit your FTP server link then try again")
+                ShowErrorMessage("The FTP directory that you specified in Settings does not exist" & vbNewLine & "Please edit your FTP server link then try again")
             Else
-                ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
         Catch ex As Exception
-            ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
         Dim PreviousElement As String = Nothing
         If Status = True Then
@@ -59,7 +59,7 @@ Partial Public Class Form1
                 End While
                 reply.Close()
             Catch ex As Exception
-                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
             reply = Nothing
             request = Nothing
@@ -275,16 +275,16 @@ Partial Public Class Form1
         Catch ex As Net.WebException
             DisableEditingFieldsAndButton()
             If ex.Message.Contains("(530)") Then
-                ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
             ElseIf ex.Message.Contains("The remote name could not be resolved") Then
-                ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
             ElseIf ex.Message.Contains("(550)") Then
-                ErrorMessageClass1("File not found on the FTP server under the specified directory" & vbNewLine & "Please refresh your file list then try again")
+                ShowErrorMessage("File not found on the FTP server under the specified directory" & vbNewLine & "Please refresh your file list then try again")
             Else
-                ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
         Catch ex As Exception
-            ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
         If loaded = True Then
             ' A valid file splits on "#&%" into exactly 12 fields. Only indices 1 to 10 are shown.
@@ -300,7 +300,7 @@ Partial Public Class Form1
             Else
                 CorruptedFile = True
                 DisableOnCorruptOnline()
-                ErrorMessageClass1("Corrupted .meltarex file detected")
+                ShowErrorMessage("Corrupted .meltarex file detected")
             End If
         Else
         End If

@@ -132,22 +132,22 @@ Partial Public Class Form1
             ' These branches match the status code or the exception's message text, so a message
             ' in another language falls through to the generic branch.
             If ex.Message.Contains("(530)") Then
-                ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
             ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
-                ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
             ElseIf ex.Message.Contains("(550)") = True Then
-                ErrorMessageClass4("It seems that the file is already deleted on the server" & vbNewLine & "Do you want to continue the upload process?")
-                ' ErrorMessageClass4 leaves the user's answer in MsgBoxResultStatus. Declining
+                AskYesOrNo("It seems that the file is already deleted on the server" & vbNewLine & "Do you want to continue the upload process?")
+                ' AskYesOrNo leaves the user's answer in MsgBoxResultStatus. Declining
                 ' leaves ContinueUpdateProcess False, so the file is queued for retry.
                 If MsgBoxResultStatus = True Then
                     ContinueUpdateProcess = True
                     DeleteSuccessStatus = True
                 End If
             Else
-                ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
         Catch ex As Exception
-            ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
         'Make a directory online
         If DeleteSuccessStatus = True Then
@@ -162,17 +162,17 @@ Partial Public Class Form1
                 CreateSuccessStatus = True
             Catch ex As WebException
                 If ex.Message.Contains("(530)") Then
-                    ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                    ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
                 ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
-                    ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                    ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
                 ElseIf ex.Message.Contains("(550)") = True Then
                     ' A 550 on MakeDirectory is taken to mean the folder already exists.
                     CreateSuccessStatus = True
                 Else
-                    ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                    ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
                 End If
             Catch ex As Exception
-                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
         End If
         ' A failed folder creation does not block the upload. Any upload error ends with the
@@ -186,16 +186,16 @@ Partial Public Class Form1
                 uploadFlag = True
             Catch ex As WebException
                 If ex.Message.Contains("(530)") Then
-                    ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                    ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
                 ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
-                    ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                    ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
                 ElseIf ex.Message.Contains("(550)") = True Then
-                    ErrorMessageClass1("Permissions error encountered" & vbNewLine & "Please check your FTP server then try again")
+                    ShowErrorMessage("Permissions error encountered" & vbNewLine & "Please check your FTP server then try again")
                 Else
-                    ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                    ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
                 End If
             Catch ex As Exception
-                ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
             End Try
         End If
         ' The button text is restored on the UI thread whether or not the upload succeeded.
@@ -268,17 +268,17 @@ Partial Public Class Form1
             RemoveEntry()
         Catch ex As WebException
             If ex.Message.Contains("(530)") Then
-                ErrorMessageClass1("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
             ElseIf ex.Message.Contains("The remote name could not be resolved") = True Then
-                ErrorMessageClass1("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                ShowErrorMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
             ElseIf ex.Message.Contains("(550)") = True Then
-                ErrorMessageClass3("It seems that the file is already deleted on the server" & vbNewLine & "You might want to refresh your directory listing")
+                ShowNoticeMessage("It seems that the file is already deleted on the server" & vbNewLine & "You might want to refresh your directory listing")
                 ContinueDeleteProcess = True
             Else
-                ErrorMessageClass1("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
+                ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
         Catch ex As Exception
-            ErrorMessageClass1("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+            ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
         'Local
         If ContinueDeleteProcess = True Then
@@ -287,22 +287,22 @@ Partial Public Class Form1
                 My.Computer.FileSystem.DeleteFile(AppTextBox1.Text & "\" & StoreEditObfuscatedNRICandItem)
                 nuked = True
             Catch filenotfound As FileNotFoundException
-                ErrorMessageClass3("It seems that the file is already deleted on your computer")
+                ShowNoticeMessage("It seems that the file is already deleted on your computer")
                 nuked = True
             Catch fileiserror As System.IO.IOException
-                ErrorMessageClass1("It seems that the file is in use" & vbNewLine & "You might want to try the deletion process manually at a later time")
+                ShowErrorMessage("It seems that the file is in use" & vbNewLine & "You might want to try the deletion process manually at a later time")
             Catch permissioniserror As UnauthorizedAccessException
-                ErrorMessageClass1("It seems that you do not have the permission to delete this file" & vbNewLine & "Please contact your system administrator regarding this issue")
+                ShowErrorMessage("It seems that you do not have the permission to delete this file" & vbNewLine & "Please contact your system administrator regarding this issue")
             Catch ex As Exception
-                ErrorMessageClass1("Fatal error occurred during the local file deletion process")
+                ShowErrorMessage("Fatal error occurred during the local file deletion process")
             End Try
             If nuked = True Then
                 'Confirm delete
-                ErrorMessageClass2_1("File deleted locally and from the FTP server")
+                ShowSuccessMessage("File deleted locally and from the FTP server")
             Else
                 ' Reached when the local delete failed after the server copy was gone, so the
                 ' two copies now differ.
-                ErrorMessageClass3("File deleted from the FTP server ONLY")
+                ShowNoticeMessage("File deleted from the FTP server ONLY")
             End If
         End If
     End Sub

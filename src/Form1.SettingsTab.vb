@@ -76,48 +76,48 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ErrorMessageClass1(ByVal Message As String)
+    Private Sub ShowErrorMessage(ByVal Message As String)
         If Me.InvokeRequired Then
             ' Invoke blocks until the box is closed, so the test thread waits for the user before
             ' going on.
-            Invoke(New ContextCallback(AddressOf ErrorMessageClass1), New Object() {Message})
+            Invoke(New ContextCallback(AddressOf ShowErrorMessage), New Object() {Message})
             Exit Sub
         Else
             MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Error")
         End If
     End Sub
 
-    Private Sub ErrorMessageClass2(ByVal Message As String)
+    Private Sub ShowFailedMessage(ByVal Message As String)
         If Me.InvokeRequired Then
-            Invoke(New ContextCallback(AddressOf ErrorMessageClass2), New Object() {Message})
+            Invoke(New ContextCallback(AddressOf ShowFailedMessage), New Object() {Message})
             Exit Sub
         Else
             MsgBox(Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Failed")
         End If
     End Sub
 
-    Private Sub ErrorMessageClass2_1(ByVal Message As String)
+    Private Sub ShowSuccessMessage(ByVal Message As String)
         If Me.InvokeRequired Then
-            Invoke(New ContextCallback(AddressOf ErrorMessageClass2_1), New Object() {Message})
+            Invoke(New ContextCallback(AddressOf ShowSuccessMessage), New Object() {Message})
             Exit Sub
         Else
             MsgBox(Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Success")
         End If
     End Sub
 
-    Private Sub ErrorMessageClass3(ByVal Message As String)
+    Private Sub ShowNoticeMessage(ByVal Message As String)
         If Me.InvokeRequired Then
-            Invoke(New ContextCallback(AddressOf ErrorMessageClass3), New Object() {Message})
+            Invoke(New ContextCallback(AddressOf ShowNoticeMessage), New Object() {Message})
             Exit Sub
         Else
             MsgBox(Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Notice")
         End If
     End Sub
 
-    Private Sub ErrorMessageClass4(ByVal Message As String)
+    Private Sub AskYesOrNo(ByVal Message As String)
 
         If Me.InvokeRequired Then
-            Invoke(New ContextCallback(AddressOf ErrorMessageClass4), New Object() {Message})
+            Invoke(New ContextCallback(AddressOf AskYesOrNo), New Object() {Message})
             Exit Sub
         Else
             Dim ReturnResult As MsgBoxResult
@@ -136,9 +136,9 @@ Partial Public Class Form1
         If NetworkAvailability = True Then
 
             If FTPTextBox1.Text.Length <= 6 Then
-                ErrorMessageClass2("Invalid server link format")
+                ShowFailedMessage("Invalid server link format")
             ElseIf FTPTextBox1.Text.Substring(0, 6) <> "ftp://" Then
-                ErrorMessageClass2("Invalid server link format")
+                ShowFailedMessage("Invalid server link format")
             Else
                 reqFTP = Nothing
                 ' Set only after Create succeeds, so reqFTP is never used while Nothing.
@@ -147,7 +147,7 @@ Partial Public Class Form1
                     reqFTP = DirectCast(FtpWebRequest.Create(FTPTextBox1.Text), FtpWebRequest)
                     FTPTestConnectionSuccess = 1
                 Catch ex As Exception
-                    ErrorMessageClass2("Invalid server link format")
+                    ShowFailedMessage("Invalid server link format")
                 End Try
 
                 If FTPTestConnectionSuccess = True Then
@@ -158,28 +158,28 @@ Partial Public Class Form1
                     Try
                         Dim response As FtpWebResponse = DirectCast(reqFTP.GetResponse(), FtpWebResponse)
                         If CInt(response.StatusCode) = "257" Then
-                            ErrorMessageClass2_1("Connection successfully established" & vbNewLine & "Click 'Apply FTP Settings' to save your settings")
+                            ShowSuccessMessage("Connection successfully established" & vbNewLine & "Click 'Apply FTP Settings' to save your settings")
                         End If
                         response.Close()
                     Catch e As WebException
                         ' Matched on the status code and the words that .NET and Mono share; any other
                         ' error falls through to the generic branch.
                         If e.Message.Contains("(530)") Then
-                            ErrorMessageClass2("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
+                            ShowFailedMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
                         ElseIf e.Message.Contains("The remote name could not be resolved") Then
-                            ErrorMessageClass2("Invalid server link" & vbNewLine & "Please check your server link then try again")
+                            ShowFailedMessage("Invalid server link" & vbNewLine & "Please check your server link then try again")
                         Else
-                            ErrorMessageClass2("A fatal error occurred during web runtime" & vbNewLine & "Error: " & e.Message)
+                            ShowFailedMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & e.Message)
                         End If
                     Catch ex As Exception
-                        ErrorMessageClass2("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
+                        ShowFailedMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
                     End Try
 
                 End If
             End If
         Else
             ' NetworkAvailability is set only at load, so this reflects the state at startup.
-            ErrorMessageClass2("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again")
+            ShowFailedMessage("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again")
         End If
         ' Reached on every path, so the controls disabled by FTPButton1_Click are always enabled
         ' again.

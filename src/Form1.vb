@@ -31,7 +31,7 @@ Partial Public Class Form1
     ''' </summary>
     Private TestConnectionThread As System.Threading.Thread             'TestConnectionThread object.
     Private TestConnectionStatus As Boolean = False                     'The state of the TestConnectionThread.
-    Public MsgBoxResultStatus As Boolean = False                        'Whether the MsgBoxResult module has been invoked.
+    Public MsgBoxResultStatus As Boolean = False                        'Whether Yes was the answer in AskYesOrNo.
     Public OpenWithFileDirectory As String                              'Initializing the variable to be used for the OpenWithFileDirectory procedure.
     Private ValidOrInvalid As Boolean = False                           'A variable to determine validity of records.
     Private OnlineNewUploadThread As System.Threading.Thread            'OnlineNewUploadThread object.

@@ -26,20 +26,20 @@ Public Class Form2
         Yellow = &H3
     End Enum
 
-    Private Sub ErrorMessageClass1(ByVal Message As String)
+    Private Sub ShowErrorMessage(ByVal Message As String)
         If Me.InvokeRequired Then
             ' Invoke runs the message box on the UI thread and blocks the worker until the user
             ' closes it.
-            Dim d As New ContextCallback(AddressOf ErrorMessageClass1)
+            Dim d As New ContextCallback(AddressOf ShowErrorMessage)
             Me.Invoke(d, New Object() {Message})
         Else
             MsgBox(Message, MsgBoxStyle.Critical, "Error")
         End If
     End Sub
 
-    Private Sub ErrorMessageClass2_1(ByVal Message As String)
+    Private Sub ShowSuccessMessage(ByVal Message As String)
         If Me.InvokeRequired Then
-            Dim d As New ContextCallback(AddressOf ErrorMessageClass2_1)
+            Dim d As New ContextCallback(AddressOf ShowSuccessMessage)
             Me.Invoke(d, New Object() {Message})
         Else
             MsgBox(Message, MsgBoxStyle.Information, "Success")
@@ -178,10 +178,10 @@ Public Class Form2
         ' Count holds only successes. With an empty list, 0 = 0, so the list is cleared as if
         ' everything succeeded.
         If Count = CopiedArrayListNRIC.Count Then
-            ErrorMessageClass2_1("All files uploaded successfully")
+            ShowSuccessMessage("All files uploaded successfully")
             ClearAndCloseForm()
         Else
-            ErrorMessageClass1("Number of files not uploaded successfully: " & FailedArrayListNRIC.Count & vbNewLine + "Please use the 'Test Connection' feature to ensure your connection is working and check whether the file exist in the stated directory")
+            ShowErrorMessage("Number of files not uploaded successfully: " & FailedArrayListNRIC.Count & vbNewLine + "Please use the 'Test Connection' feature to ensure your connection is working and check whether the file exist in the stated directory")
             UpdateArray()
 
         End If
