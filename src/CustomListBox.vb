@@ -149,7 +149,7 @@ Public Class CustomListBox
                 AddHandler label.MouseLeave, AddressOf Item_Leave
                 ' Wired to MouseUp, so Item_Clicked fires when the button is released over a
                 ' label.
-                AddHandler label.MouseUp, AddressOf Item_Mousedown    
+                AddHandler label.MouseUp, AddressOf Item_MouseUp    
             End With
             '----------------'
             With panel
@@ -189,7 +189,7 @@ Public Class CustomListBox
         sender.BackColor = bgColor
         sender.ForeColor = txtColor
     End Sub
-    Private Sub Item_Mousedown(ByVal sender As Label, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Item_MouseUp(ByVal sender As Label, ByVal e As System.Windows.Forms.MouseEventArgs)
         Select Case e.Button
             Case System.Windows.Forms.MouseButtons.Left
                 ' The event has no arguments; handlers get the selected file name from itemID.

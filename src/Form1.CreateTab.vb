@@ -12,15 +12,15 @@ Partial Public Class Form1
     Inherits Form
 
     Private Sub OnlineNewUpload()
-        Dim netcredentials As Boolean
-        Dim FileNotExist As Boolean = False
+        Dim UploadSuccess As Boolean
+        Dim DirectoryReady As Boolean = False
         Try
             Dim request As FtpWebRequest = WebRequest.Create(My.Settings.FTPLink & "/" & StoreObfuscatedNRIC)
             request.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
             request.Method = WebRequestMethods.Ftp.MakeDirectory
             Dim response As FtpWebResponse = request.GetResponse()
             response.Close()
-            FileNotExist = True
+            DirectoryReady = True
         Catch ex As WebException
             ' Matched on the status code and the words that .NET and Mono share; any other error
             ' falls to the generic branch.
@@ -31,7 +31,7 @@ Partial Public Class Form1
             ElseIf ex.Message.Contains("(550)") Then
                 ' A 550 on MakeDirectory is treated like success, so the upload is still attempted
                 ' into the existing path.
-                FileNotExist = True
+                DirectoryReady = True
             Else
                 ShowErrorMessage("A fatal error occurred during web runtime" & vbNewLine & "Error: " & ex.Message)
             End If
@@ -39,13 +39,13 @@ Partial Public Class Form1
             ShowErrorMessage("A fatal error occurred during runtime" & vbNewLine & "Error: " & ex.Message)
         End Try
 
-        netcredentials = False
-        If FileNotExist = True Then
+        UploadSuccess = False
+        If DirectoryReady = True Then
             Try
                 ' Arguments False and 1000 mean no progress dialog and a 1000 ms connection
                 ' timeout.
                 My.Computer.Network.UploadFile(AppTextBox1.Text & "\" & StoreObfuscatedNRIC & "\" & FileNameOutside, My.Settings.FTPLink & "/" & StoreObfuscatedNRIC & "/" & FileNameOutside, My.Settings.FTPUser, My.Settings.FTPPass, False, 1000, FileIO.UICancelOption.DoNothing)
-                netcredentials = True
+                UploadSuccess = True
             Catch ex As WebException
                 If ex.Message.Contains("(530)") Then
                     ShowErrorMessage("Invalid network credentials" & vbNewLine & "Please check your network credentials then try again")
@@ -61,7 +61,7 @@ Partial Public Class Form1
             End Try
         End If
 
-        If netcredentials = True Then
+        If UploadSuccess = True Then
 
         Else
             ' These three lists are parallel, with one entry per failed file at the same index.
@@ -95,18 +95,18 @@ Partial Public Class Form1
             If MainTabbingControl.SelectedTab.Text = "      Create appointment      " Then
                 If e.KeyCode = Keys.Enter Then
                     Dim AllFiles As Object = Nothing
-                    Dim ErrorOccured As Boolean = False
+                    Dim FilesRead As Boolean = False
                     Try
-                        ' GetFiles throws when this ID has no folder yet. ErrorOccured then stays
+                        ' GetFiles throws when this ID has no folder yet. FilesRead then stays
                         ' False and the name fields are cleared.
                         AllFiles = My.Computer.FileSystem.GetFiles(AppTextBox1.Text & "\" & ObfuscateString(UITextBox1.Text),
                                                                    FileIO.SearchOption.SearchTopLevelOnly, "*.meltarex")
-                        ErrorOccured = True
+                        FilesRead = True
                     Catch ex As Exception
 
                     End Try
 
-                    If ErrorOccured = True Then
+                    If FilesRead = True Then
                         Dim NRICOnlyArray As New ArrayList
                         For Each name As String In AllFiles
                             NRICOnlyArray.Add(System.IO.Path.GetFileName(name))
@@ -471,13 +471,13 @@ Partial Public Class Form1
         End If
 
         If allcheck = True Then
-            Dim OrganizedChar1 As String = CreateTextBox1.Text & CreateTextBox2.Text & CreateTextBox3.Text & CreateTextBox4.Text &
-                                           CreateTextBox5.Text & CreateTextBox6.Text & CreateTextBox7.Text & CreateTextBox8.Text &
-                                           CreateTextBox9.Text & CreateTextBox10.Text
+            Dim newAppt As String = CreateTextBox1.Text & CreateTextBox2.Text & CreateTextBox3.Text & CreateTextBox4.Text &
+                                    CreateTextBox5.Text & CreateTextBox6.Text & CreateTextBox7.Text & CreateTextBox8.Text &
+                                    CreateTextBox9.Text & CreateTextBox10.Text
             ' A field containing the delimiter would shift every later field when the record is
             ' split again and break the twelve-part check used on lookup. So all ten boxes are
             ' rejected together.
-            If OrganizedChar1.Contains("#&%") Then
+            If newAppt.Contains("#&%") Then
                 MsgBox("Invalid data found in your appointment entry", MsgBoxStyle.Critical, "Fatal error")
             Else
                 Dim finalconfirmation As New CreationConfirmationDialog()

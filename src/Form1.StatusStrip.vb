@@ -156,7 +156,7 @@ Partial Public Class Form1
             ToolStripStatusLabel1.Text = "Red: Application have detected that you are NOT connected to any network"
         End If
     End Sub
-    Private Sub ShowLastAppointmentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowLastModifiedToolStripMenuItem.Click
+    Private Sub ShowLastModifiedToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShowLastModifiedToolStripMenuItem.Click
         Try
             Dim root As DirectoryInfo = New DirectoryInfo(AppTextBox1.Text)
             ' Searches every subfolder of the local directory. The newest file by LastWriteTime is
@@ -240,10 +240,10 @@ Partial Public Class Form1
     End Sub
     Private Sub ToolStripStatusLabel4_Click(sender As Object, e As EventArgs) Handles ToolStripStatusLabel4.Click
         ' Every third click shows the message and resets the counter to 0.
-        EncryptionCount += 1
-        If EncryptionCount = 3 Then
+        NetworkDotClickCount += 1
+        If NetworkDotClickCount = 3 Then
             MsgBox("You found the easter egg" + vbCrLf + "Due to security reasons, the encryption and decryption test was removed", MsgBoxStyle.Information, "Easter egg found")
-            EncryptionCount = 0
+            NetworkDotClickCount = 0
         End If
     End Sub
 #End Region
@@ -259,53 +259,50 @@ Partial Public Class Form1
     ''' callers cannot tell a failure apart from empty output.
     ''' </summary>
     Private Function AESEncryption(input As String, key As String, iv As String) As String
-        Dim HOLY8 As New RijndaelManaged
+        Dim AesAlgorithm As New RijndaelManaged
         Dim StoreCiphertext As String = ""
-        Dim secureText As New SecureString
-        Dim secureText2 As New SecureString
         Try
             ' Assigning Key below resets the key size from the byte length, so this setting only
             ' holds for a 32-byte key.
-            HOLY8.KeySize = 256
-            HOLY8.Mode = CipherMode.CBC
-            HOLY8.Padding = PaddingMode.PKCS7
+            AesAlgorithm.KeySize = 256
+            AesAlgorithm.Mode = CipherMode.CBC
+            AesAlgorithm.Padding = PaddingMode.PKCS7
 
-            HOLY8.Key = Encoding.UTF8.GetBytes(key)
-            HOLY8.IV = Encoding.UTF8.GetBytes(iv)
-            Dim TrTx As ICryptoTransform = HOLY8.CreateEncryptor
-            Dim PlBt() As Byte
-            PlBt = Encoding.UTF8.GetBytes(input)
-            Dim CpBt() As Byte
-            CpBt = TrTx.TransformFinalBlock(PlBt, 0, PlBt.Length)
-            StoreCiphertext = Convert.ToBase64String(CpBt)
+            AesAlgorithm.Key = Encoding.UTF8.GetBytes(key)
+            AesAlgorithm.IV = Encoding.UTF8.GetBytes(iv)
+            Dim Transform As ICryptoTransform = AesAlgorithm.CreateEncryptor
+            Dim PlainBytes() As Byte
+            PlainBytes = Encoding.UTF8.GetBytes(input)
+            Dim CipherBytes() As Byte
+            CipherBytes = Transform.TransformFinalBlock(PlainBytes, 0, PlainBytes.Length)
+            StoreCiphertext = Convert.ToBase64String(CipherBytes)
         Catch ex As Exception
         End Try
         Return StoreCiphertext
     End Function
     ''' <summary>
     ''' Reverses AESEncryption, and needs its Base64 output with the same key and IV. Bad Base64, a
-    ''' wrong key or IV, or a padding mismatch all return an empty string. Despite its name,
-    ''' StoreCiphertext here holds the decrypted plaintext.
+    ''' wrong key or IV, or a padding mismatch all return an empty string.
     ''' </summary>
     Private Function AESDecryption(input As String, key As String, iv As String) As String
-        Dim HOLY8 As New RijndaelManaged
-        Dim StoreCiphertext As String = ""
+        Dim AesAlgorithm As New RijndaelManaged
+        Dim StorePlaintext As String = ""
         Try
-            HOLY8.KeySize = 256
-            HOLY8.Mode = CipherMode.CBC
-            HOLY8.Padding = PaddingMode.PKCS7
+            AesAlgorithm.KeySize = 256
+            AesAlgorithm.Mode = CipherMode.CBC
+            AesAlgorithm.Padding = PaddingMode.PKCS7
 
-            HOLY8.Key = Encoding.UTF8.GetBytes(key)
-            HOLY8.IV = Encoding.UTF8.GetBytes(iv)
-            Dim TrTx As ICryptoTransform = HOLY8.CreateDecryptor
-            Dim PlBt() As Byte
-            PlBt = Convert.FromBase64String(input)
-            Dim CpBt() As Byte
-            CpBt = TrTx.TransformFinalBlock(PlBt, 0, PlBt.Length)
-            StoreCiphertext = Encoding.UTF8.GetString(CpBt)
+            AesAlgorithm.Key = Encoding.UTF8.GetBytes(key)
+            AesAlgorithm.IV = Encoding.UTF8.GetBytes(iv)
+            Dim Transform As ICryptoTransform = AesAlgorithm.CreateDecryptor
+            Dim CipherBytes() As Byte
+            CipherBytes = Convert.FromBase64String(input)
+            Dim PlainBytes() As Byte
+            PlainBytes = Transform.TransformFinalBlock(CipherBytes, 0, CipherBytes.Length)
+            StorePlaintext = Encoding.UTF8.GetString(PlainBytes)
         Catch ex As Exception
         End Try
-        Return StoreCiphertext
+        Return StorePlaintext
     End Function
 #End Region
 

@@ -73,7 +73,7 @@ Partial Public Class Form1
     Private OnlineEditUploadThread As System.Threading.Thread           'The Thread for Editing Status.
     Private DeleteOnlineFileThread As System.Threading.Thread           'The Thread for Deleting Online File.
     Private BalloonHint As New ToolTip                                  'Tooltip.
-    Public EncryptionCount As Integer = 0                               'An integer to store the number of encryptions.
+    Public NetworkDotClickCount As Integer = 0                          'An integer to store the clicks on the network dot.
 
 #Region " Windows Form Designer generated code "
 
