@@ -135,7 +135,6 @@ Public Class CustomListBox
                 .Height = itemHeight
                 ' Item_Enter copies this Tag into itemID.
                 .Tag = filename
-                .Height = itemHeight
                 .Padding = ItemPadding
 
                 'text and textstyle properties

@@ -90,18 +90,17 @@ Partial Public Class Form1
             ' Only names whose first dot-separated part is exactly 14 characters are listed, read
             ' as yyyyMMddHHmmss. For example, "YYYYMMDDhhmmss.meltarex" splits into a year, month,
             ' day, hour, minute and second. Other names are skipped without notice.
-            If mystring(0).ToString.Length = 14 Then
+            If mystring(0).Length = 14 Then
                 Try
-                    Dim year As String = mystring(0).ToString.Substring(0, 4)
-                    Dim month As String = mystring(0).ToString.Substring(4, 2)
-                    Dim day As String = mystring(0).ToString.Substring(6, 2)
-                    Dim hour As String = mystring(0).ToString.Substring(8, 6)
-                    Dim hour1 As String = mystring(0).ToString.Substring(8, 2)
-                    Dim minute As String = mystring(0).ToString.Substring(10, 2)
-                    Dim second As String = mystring(0).ToString.Substring(12, 2)
+                    Dim year As String = mystring(0).Substring(0, 4)
+                    Dim month As String = mystring(0).Substring(4, 2)
+                    Dim day As String = mystring(0).Substring(6, 2)
+                    Dim hour As String = mystring(0).Substring(8, 2)
+                    Dim minute As String = mystring(0).Substring(10, 2)
+                    Dim second As String = mystring(0).Substring(12, 2)
                     ' The strings convert to integers implicitly. Non-digits or an out-of-range
                     ' date throw, and the catch below drops that entry.
-                    Dim d As New DateTime(year, month, day, hour1, minute, second)
+                    Dim d As New DateTime(year, month, day, hour, minute, second)
                     ' hh with tt gives a 12-hour clock with AM/PM.
                     Dim UsedFormated As String = d.ToString("dddd, dd/MM/yyyy, hh:mm:ss tt")
                     ColorListBox1.Items.Add(UsedFormated & vbNewLine & text)
@@ -134,7 +133,6 @@ Partial Public Class Form1
                 ' server on a background thread.
                 If AppCheckBox1.Checked = True Then
                     ColorListBox1.Items.Clear()
-                    Dim loaded = False
                     Dim FeedstringforArray As New ArrayList
                     If My.Computer.FileSystem.DirectoryExists(AppTextBox1.Text & "\" & ObfuscateString(UITextBox1.Text)) Then
                         For Each files As String In My.Computer.FileSystem.GetFiles(AppTextBox1.Text & "\" & ObfuscateString(UITextBox1.Text), FileIO.SearchOption.SearchTopLevelOnly, "*.meltarex")
@@ -144,34 +142,30 @@ Partial Public Class Form1
                     ' Names are yyyyMMddHHmmss: sorted, then reversed, the most recent is at the top.
                     FeedstringforArray.Sort()
                     FeedstringforArray.Reverse()
-                    loaded = True
-                    If loaded = True Then
-                        For Each element As String In FeedstringforArray
-                            Dim mystring() As String
-                            mystring = Split(IO.Path.GetFileName(element), ".", -1)
-                            If mystring(0).ToString.Length = 14 Then
-                                Try
-                                    Dim year As String = mystring(0).ToString.Substring(0, 4)
-                                    Dim month As String = mystring(0).ToString.Substring(4, 2)
-                                    Dim day As String = mystring(0).ToString.Substring(6, 2)
-                                    Dim hour As String = mystring(0).ToString.Substring(8, 6)
-                                    Dim hour1 As String = mystring(0).ToString.Substring(8, 2)
-                                    Dim minute As String = mystring(0).ToString.Substring(10, 2)
-                                    Dim second As String = mystring(0).ToString.Substring(12, 2)
-                                    Dim d As New DateTime(year, month, day, hour1, minute, second)
-                                    Dim UsedFormated As String = d.ToString("dddd, dd/MM/yyyy, hh:mm:ss tt")
-                                    ColorListBox1.Items.Add(UsedFormated & vbNewLine & IO.Path.GetFileName(element))
-                                Catch ex As Exception
-                                End Try
-                            End If
-                        Next
-                        ' A missing folder, or no files with valid names, both end here.
-                        If ColorListBox1.Items.Count = 0 Then
-                            MsgBox("No appointments are found for that patient", MsgBoxStyle.Information, "Notice")
-                        Else
-                            EditingSessionStatus = True
-                            StoreEditObfuscatedNRIC = ObfuscateString(UITextBox1.Text)
+                    For Each element As String In FeedstringforArray
+                        Dim mystring() As String
+                        mystring = Split(IO.Path.GetFileName(element), ".", -1)
+                        If mystring(0).Length = 14 Then
+                            Try
+                                Dim year As String = mystring(0).Substring(0, 4)
+                                Dim month As String = mystring(0).Substring(4, 2)
+                                Dim day As String = mystring(0).Substring(6, 2)
+                                Dim hour As String = mystring(0).Substring(8, 2)
+                                Dim minute As String = mystring(0).Substring(10, 2)
+                                Dim second As String = mystring(0).Substring(12, 2)
+                                Dim d As New DateTime(year, month, day, hour, minute, second)
+                                Dim UsedFormated As String = d.ToString("dddd, dd/MM/yyyy, hh:mm:ss tt")
+                                ColorListBox1.Items.Add(UsedFormated & vbNewLine & IO.Path.GetFileName(element))
+                            Catch ex As Exception
+                            End Try
                         End If
+                    Next
+                    ' A missing folder, or no files with valid names, both end here.
+                    If ColorListBox1.Items.Count = 0 Then
+                        MsgBox("No appointments are found for that patient", MsgBoxStyle.Information, "Notice")
+                    Else
+                        EditingSessionStatus = True
+                        StoreEditObfuscatedNRIC = ObfuscateString(UITextBox1.Text)
                     End If
                 Else
                     If NetworkAvailability = False Then
@@ -323,7 +317,7 @@ Partial Public Class Form1
         Else
             ' The online code holds the encrypted server address of the file. The offline code
             ' holds the encrypted full file text, so its density grows with the record size.
-            OnlineQRGraphic.Text = BuildAES256((FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItemSlash))
+            OnlineQRGraphic.Text = BuildAES256(FTPTextBox1.Text & "/" & StoreEditObfuscatedNRICandItemSlash)
             OfflineQRGraphic.Text = BuildAES256(My.Computer.FileSystem.ReadAllText(AppTextBox1.Text & "\" & StoreEditObfuscatedNRICandItem))
         End If
     End Sub

@@ -41,8 +41,6 @@ Partial Public Class Form1
     Public Function UnObfuscateString(sInput As String) As String
         'INITIALISE THE VARIABLES
         Dim sOutput As String = ""
-        Dim sFirstHalf As String = ""
-        Dim sScndHalf As String = ""
         Dim lInputLen As Integer
         Dim lFirstPart As Integer
         Dim lMidLength As Integer

@@ -122,10 +122,10 @@ Partial Public Class Form1
         Else
             Dim ReturnResult As MsgBoxResult
             ' Reset first, so a No answer or a closed box leaves it False. Only Yes sets it True.
-            MsgBoxResultStatus = 0
+            MsgBoxResultStatus = False
             ReturnResult = MsgBox(Message, MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo, "Notice")
             If ReturnResult = MsgBoxResult.Yes Then
-                MsgBoxResultStatus = 1
+                MsgBoxResultStatus = True
             Else
             End If
         End If
@@ -142,10 +142,10 @@ Partial Public Class Form1
             Else
                 reqFTP = Nothing
                 ' Set only after Create succeeds, so reqFTP is never used while Nothing.
-                Dim FTPTestConnectionSuccess As Boolean = 0
+                Dim FTPTestConnectionSuccess As Boolean = False
                 Try
                     reqFTP = DirectCast(FtpWebRequest.Create(FTPTextBox1.Text), FtpWebRequest)
-                    FTPTestConnectionSuccess = 1
+                    FTPTestConnectionSuccess = True
                 Catch ex As Exception
                     ShowFailedMessage("Invalid server link format")
                 End Try
@@ -157,7 +157,7 @@ Partial Public Class Form1
                     reqFTP.Method = "PWD"
                     Try
                         Dim response As FtpWebResponse = DirectCast(reqFTP.GetResponse(), FtpWebResponse)
-                        If CInt(response.StatusCode) = "257" Then
+                        If response.StatusCode = FtpStatusCode.PathnameCreated Then
                             ShowSuccessMessage("Connection successfully established" & vbNewLine & "Click 'Apply FTP Settings' to save your settings")
                         End If
                         response.Close()
@@ -197,7 +197,6 @@ Partial Public Class Form1
         My.Settings.FailedUploadDestination = FilesNotUploadedDestination
         My.Settings.FailedUploadSource = FilesNotUploadedSource
         My.Settings.FailedObfuscatedNRIC = FilesNotUploadedNRIC
-        My.Settings.FirstRun = My.Settings.FirstRun
     End Sub
 
     Private Function BuildAES256(data As String)
@@ -248,7 +247,7 @@ Partial Public Class Form1
 
         ' Command holds the command-line arguments. It is non-empty when the app is launched with
         ' a file.
-        OpenWithFileDirectory = Command.ToString
+        OpenWithFileDirectory = Command()
         If OpenWithFileDirectory <> "" Then
             OpenWithDialog.ShowDialog()
         End If

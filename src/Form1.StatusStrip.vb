@@ -370,7 +370,7 @@ Partial Public Class Form1
                     If CorruptedFile = False Then
                         ' The record is rejoined with the same separator, so the offline QR
                         ' encodes all 12 fields as stored on disk.
-                        OfflineQRGraphic.Text = CStr(BuildAES256(String.Join("#&%", SplittedArray)))
+                        OfflineQRGraphic.Text = BuildAES256(String.Join("#&%", SplittedArray))
                         EditButton2.Enabled = True
                         EditButton3.Enabled = True
                         EditingFields.Enabled = True

@@ -30,8 +30,7 @@ Public Class Form2
         If Me.InvokeRequired Then
             ' Invoke runs the message box on the UI thread and blocks the worker until the user
             ' closes it.
-            Dim d As New ContextCallback(AddressOf ShowErrorMessage)
-            Me.Invoke(d, New Object() {Message})
+            Me.Invoke(New ContextCallback(AddressOf ShowErrorMessage), New Object() {Message})
         Else
             MsgBox(Message, MsgBoxStyle.Critical, "Error")
         End If
@@ -39,8 +38,7 @@ Public Class Form2
 
     Private Sub ShowSuccessMessage(ByVal Message As String)
         If Me.InvokeRequired Then
-            Dim d As New ContextCallback(AddressOf ShowSuccessMessage)
-            Me.Invoke(d, New Object() {Message})
+            Me.Invoke(New ContextCallback(AddressOf ShowSuccessMessage), New Object() {Message})
         Else
             MsgBox(Message, MsgBoxStyle.Information, "Success")
         End If
@@ -94,7 +92,7 @@ Public Class Form2
             ' The bar's Step is left at its default of 10, so each file moves it one step whether
             ' it succeeds or fails. For example, 3 files give a Maximum of 30 and three calls to
             ' PerformStep.
-            ProgressBar1.Maximum = Form1.FilesNotUploadedNRIC.Count * 10
+            ProgressBar1.Maximum = Form1.FilesNotUploadedNRIC.Count * ProgressBar1.Step
             ProgressBar1.Value = 0
             ProgressBar1.Style = ProgressBarStyle.Continuous
             ' The worker reads these copies, not Form1's lists. The three lists run in parallel:
@@ -197,10 +195,9 @@ Public Class Form2
 
     Private Sub UpdateProgressBar()
         If Me.InvokeRequired Then
-            Dim d As New ContextCallback(AddressOf UpdateProgressBar)
             ' The dummy object fills the state argument of ContextCallback, which this method does
             ' not use.
-            Me.Invoke(d, New Object() {New Object})
+            Me.Invoke(New ContextCallback(AddressOf UpdateProgressBar), New Object() {New Object})
         Else
             ProgressBar1.PerformStep()
 
@@ -209,8 +206,7 @@ Public Class Form2
 
     Private Sub ClearAndCloseForm()
         If Me.InvokeRequired Then
-            Dim d As New ContextCallback(AddressOf ClearAndCloseForm)
-            Me.Invoke(d, New Object() {New Object})
+            Me.Invoke(New ContextCallback(AddressOf ClearAndCloseForm), New Object() {New Object})
         Else
             Form1.FilesNotUploadedDestination.Clear()
             Form1.FilesNotUploadedSource.Clear()
@@ -224,8 +220,7 @@ Public Class Form2
     End Sub
     Private Sub UpdateArray()
         If Me.InvokeRequired Then
-            Dim d As New ContextCallback(AddressOf UpdateArray)
-            Me.Invoke(d, New Object() {New Object})
+            Me.Invoke(New ContextCallback(AddressOf UpdateArray), New Object() {New Object})
         Else
             ' Form1 receives new lists holding only the failed files, in the same parallel order,
             ' for the next retry.
