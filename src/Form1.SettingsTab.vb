@@ -178,7 +178,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            ' NetworkAvailability is set only at load, so this reflects the state at startup.
+            ' NetworkAvailability is set at load and whenever the network availability changes.
             ShowFailedMessage("I cannot detect any network connection" & vbNewLine & "Please make sure you are connected to the Internet and try again")
         End If
         ' Reached on every path, so the controls disabled by FTPButton1_Click are always enabled
@@ -189,8 +189,7 @@ Partial Public Class Form1
     'SYSTEM BASIC STUFFS
 
     Private Sub Form1_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' This persists the app options and the failed-upload lists. The lists may still be
-        ' Nothing if none were loaded.
+        ' This persists the app options and the failed-upload lists.
         My.Settings.LocalDir = AppTextBox1.Text
         My.Settings.OfflineMode = AppCheckBox1.Checked
         My.Settings.AllowOtherIdentifier = AppCheckBox2.Checked

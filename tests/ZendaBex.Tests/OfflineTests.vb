@@ -1,4 +1,4 @@
-''' <summary>The jobs of offline mode, from the Create and Edit tabs.</summary>
+''' <summary>Offline mode, from the Create and Edit tabs.</summary>
 Public Class OfflineTests
     <Fact>
     Public Sub CreateAppointmentWritesTheRecordAndClearsTheFields()

@@ -1,4 +1,4 @@
-''' <summary>The jobs of online mode, against the local FTP server (README, .ci/run).</summary>
+''' <summary>Online mode, against the local FTP server (README, .ci/run).</summary>
 Public Class OnlineTests
     Private Shared Function PatientLink(form As Global.ZendaBex.Form1) As String
         Return Global.ZendaBex.My.Settings.FTPLink & "/" & form.ObfuscateString(Nric)

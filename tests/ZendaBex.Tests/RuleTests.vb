@@ -1,4 +1,4 @@
-''' <summary>The rules that the jobs rest on.</summary>
+''' <summary>The rules that records rest on: the NRIC check, the folder names, the QR encryption and the listed names.</summary>
 Public Class RuleTests
     <Fact>
     Public Sub TestNricChecksPrefixCheckLetterLengthAndDigits()
