@@ -225,7 +225,7 @@ Partial Public Class Form1
             FTPUploadCredential.Credentials = New NetworkCredential(My.Settings.FTPUser, My.Settings.FTPPass)
 
             FTPUploadCredential.UploadString(My.Settings.FTPLink & "/" & "E624S4029" & "/" & "20171206230324" & ".meltarex", testString)
-            MsgBox(("successful"))
+            MsgBox("successful")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
